@@ -64,6 +64,17 @@ Public MustInherit Class FormTest
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Selects the items in a list as a user's click and control-clicks do.
+    ''' </summary>
+    Protected Shared Sub Pick(ByVal list As ListBox, ByVal ParamArray picked() As String)
+        list.ClearSelected()
+        For Each item As String In picked
+            list.SelectedItems.Add(item)
+        Next
+        Click(list)
+    End Sub
+
     Protected Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim deadline As Date = Now.AddSeconds(10)
         While Not condition() AndAlso Now < deadline

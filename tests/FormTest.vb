@@ -14,6 +14,7 @@ Public MustInherit Class FormTest
     Protected ReadOnly Messages As New List(Of String)
     Protected form As FS.FlexiStak
     Private WithEvents answerer As New Timer With {.Interval = 50}
+    Private unexpected As Integer
 
     ''' <summary>
     ''' Copies the shipped data file, runs the SQL on it, and starts the program.
@@ -86,10 +87,15 @@ Public MustInherit Class FormTest
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles answerer.Tick
         Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
-        If dialog Is Nothing OrElse Replies.Count = 0 Then Exit Sub
-        Dim reply As String = Replies.Dequeue()
+        If dialog Is Nothing Then Exit Sub
         Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If text IsNot Nothing Then Messages.Add(text.GetValue(dialog))
+        If Replies.Count = 0 Then
+            unexpected += 1
+            dialog.Close()
+            Exit Sub
+        End If
+        Dim reply As String = Replies.Dequeue()
         Dim button As Button = dialog.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = reply)
         If button Is Nothing Then
             For Each box As Control In dialog.Controls.Cast(Of Control).Where(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
@@ -102,6 +108,8 @@ Public MustInherit Class FormTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         answerer.Stop()
+        Assert.Equal(0, unexpected)
+        Assert.Empty(Replies)
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
             open.Dispose()
         Next

@@ -14,6 +14,7 @@ Public Class CardTests
         Assert.Equal("adios,bonjour,hola", Items(form.ListAllCards))
         form.cboStaks.SelectedItem = "French"
         Assert.Equal("adios,bonjour", Items(form.ListCurrentCards))
+        Assert.Equal(0, OpenDataFiles())
         form.Button9.PerformClick()
         Assert.Same(form.tabHome, form.TabControl1.SelectedTab)
     End Sub

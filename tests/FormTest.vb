@@ -43,9 +43,9 @@ Public MustInherit Class FormTest
     ''' </summary>
     Protected Function Query(ByVal sql As String) As String
         Dim rows As New List(Of String)
-        Using db As New SqliteConnection("Data Source=" & Path.Combine(Data, "stakdata.fx"))
+        Using db As New SqliteConnection("Data Source=" & Path.Combine(Data, "stakdata.fx")), command As New SqliteCommand(sql, db)
             db.Open()
-            Using reader As SqliteDataReader = New SqliteCommand(sql, db).ExecuteReader()
+            Using reader As SqliteDataReader = command.ExecuteReader()
                 While reader.Read()
                     rows.Add(String.Join("|", Enumerable.Range(0, reader.FieldCount).Select(Function(i) reader(i).ToString())))
                 End While
@@ -75,6 +75,13 @@ Public MustInherit Class FormTest
         Next
         Click(list)
     End Sub
+
+    ''' <summary>
+    ''' How many times the test process has the data file open.
+    ''' </summary>
+    Protected Shared Function OpenDataFiles() As Integer
+        Return Directory.GetFiles("/proc/self/fd").Count(Function(fd) New Mono.Unix.UnixSymbolicLinkInfo(fd).ContentsPath.EndsWith("stakdata.fx"))
+    End Function
 
     Protected Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim deadline As Date = Now.AddSeconds(10)

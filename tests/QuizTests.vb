@@ -38,6 +38,14 @@ Public Class QuizTests
         form.chkReverse.Checked = True
         form.btnNextCard.PerformClick()
         Assert.Equal(If(form.Label2.Text = "adios", "bye", "hello"), form.Label1.Text)
+        Query("update card set answer = 'hello'")
+        form.btnNextCard.PerformClick()
+        For draw As Integer = 1 To 2
+            Dim before As String = form.Label2.Text
+            form.btnNextCard.PerformClick()
+            Assert.Equal("hello", form.Label1.Text)
+            Assert.NotEqual(before, form.Label2.Text)
+        Next
         form.Button13.PerformClick()
         Assert.False(form.chkReverse.Visible Or form.txtFlip.Visible)
         Assert.Equal("More >>", form.Button13.Text)

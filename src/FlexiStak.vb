@@ -1,5 +1,4 @@
 Imports ADODB
-Imports System.Data.SqlClient
 
 Partial Public Class FlexiStak
             Inherits System.Windows.Forms.Form
